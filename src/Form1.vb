@@ -10,7 +10,7 @@ Public Class Form1
     ''' the fields stored in each node's text.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        If (TextBox1.Text.Contains("|") Or TextBox2.Text.Contains("|") Or TextBox2.Text.Contains("|")) Then
+        If (TextBox1.Text.Contains("|") Or TextBox2.Text.Contains("|") Or TextBox11.Text.Contains("|")) Then
             MsgBox("Ungültiges Zeichen: |")
         Else
             ' The first node becomes the root and stores only the plain label, with no "|" fields.
@@ -73,7 +73,7 @@ Public Class Form1
         ' target.
         If TreeView1.SelectedNode.Level > 0 Then
             Dim sel As TreeNode = TreeView1.SelectedNode.Parent
-            TreeView1.Nodes.Remove(TreeView1.SelectedNode)
+            TreeView1.SelectedNode.Remove()
             TreeView1.SelectedNode = sel
         Else
             TreeView1.Nodes.Remove(TreeView1.SelectedNode)
@@ -264,12 +264,12 @@ Public Class Form1
     End Sub
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' Takes the first field of sets.JuB as pfad only if it names an existing file ending in
-        ' pdflatex.exe. Otherwise neuset asks again. "Or" evaluates both conditions.
+        ' Takes the first field of sets.JuB as pfad only if it names a folder that holds
+        ' bin\pdflatex.exe. Otherwise neuset asks again.
         If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\sets.JuB") Then
             Dim txt As String = My.Computer.FileSystem.ReadAllText(My.Application.Info.DirectoryPath & "\sets.JuB")
             Dim wissdk() As String = txt.Split(Chr(23))
-            If Not My.Computer.FileSystem.FileExists(wissdk(0)) Or Not wissdk(0).EndsWith("pdflatex.exe") Then
+            If Not My.Computer.FileSystem.FileExists(wissdk(0) & "\bin\pdflatex.exe") Then
                 neuset()
             Else
                 pfad = wissdk(0)
