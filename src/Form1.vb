@@ -189,7 +189,8 @@ Public Class Form1
 
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         ' Closes a viewer left from the previous preview, so at most one preview started here
-        ' stays open.
+        ' stays open. On Unix the viewer is a child of xdg-open, which then ends by itself.
+        If Environment.OSVersion.Platform = PlatformID.Unix And Not (aktop Is Nothing OrElse aktop.HasExited) Then Process.Start("pkill", "-P " & aktop.Id).WaitForExit() : aktop.WaitForExit()
         If Not (aktop Is Nothing OrElse aktop.HasExited) Then aktop.Kill()
         ' Regenerates the code first, so the preview always matches the current tree and styles.
         Button5_Click(Button5, System.EventArgs.Empty)
@@ -199,17 +200,18 @@ Public Class Form1
         ' Encoding.ASCII writes any non-ASCII character, such as an umlaut, as "?".
         My.Computer.FileSystem.WriteAllText(My.Application.Info.DirectoryPath & "\tmp.tex", texd, False, System.Text.Encoding.ASCII)
         Dim pd As New System.Diagnostics.Process
-        ' Both paths are quoted so that spaces in folder names survive. The compiler is expected
-        ' at pfad\bin\pdflatex.exe.
-        pd.StartInfo = New System.Diagnostics.ProcessStartInfo("""" & pfad & "\bin\pdflatex.exe""", """" & My.Application.Info.DirectoryPath & "\tmp.tex""")
+        ' The argument is quoted so that spaces in folder names survive; a FileName needs no quotes.
+        ' The compiler is expected at pfad\bin\pdflatex.exe.
+        pd.StartInfo = New System.Diagnostics.ProcessStartInfo(pfad & "\bin\pdflatex.exe", """" & My.Application.Info.DirectoryPath & "\tmp.tex""")
         pd.Start()
         ' Waits for pdflatex to finish before the PDF is opened.
         pd.WaitForExit()
 
         aktop = New System.Diagnostics.Process
-        ' Opens the PDF through its shell file association. The process is kept in aktop so the
-        ' next preview can close it.
-        aktop.StartInfo.FileName = """" & My.Application.Info.DirectoryPath & "\tmp.pdf"""
+        ' Opens the PDF through its shell file association, on Unix through xdg-open. The process
+        ' is kept in aktop so the next preview can close it.
+        aktop.StartInfo.FileName = My.Application.Info.DirectoryPath & "\tmp.pdf"
+        If Environment.OSVersion.Platform = PlatformID.Unix Then aktop.StartInfo = New ProcessStartInfo("xdg-open", """" & aktop.StartInfo.FileName.Replace("\", "/") & """")
         aktop.Start()
     End Sub
 
@@ -248,8 +250,7 @@ Public Class Form1
             Dim Speicherdialog As New FolderBrowserDialog
             Speicherdialog.SelectedPath = "C:\Programme\MiKTeX 2.9\miktex"
             Do
-                Speicherdialog.ShowDialog()
-                If Speicherdialog.SelectedPath = "" Then Me.Close() : Exit Sub
+                If Speicherdialog.ShowDialog() <> DialogResult.OK Then Me.Close() : Exit Sub
                 ' The match is unanchored and case-sensitive. "D:\Tools\MiKTeX 2.9\miktex"
                 ' matches, while "D:\miktex" and "D:\x\MiKTeX" do not.
                 If System.Text.RegularExpressions.Regex.IsMatch(Speicherdialog.SelectedPath, ".:\\.*\\miktex") Then
