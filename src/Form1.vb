@@ -189,9 +189,9 @@ Public Class Form1
 
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         ' Closes a viewer left from the previous preview, so at most one preview started here
-        ' stays open. On Unix the viewer is a child of xdg-open, which then ends by itself.
-        If Environment.OSVersion.Platform = PlatformID.Unix And Not (aktop Is Nothing OrElse aktop.HasExited) Then Process.Start("pkill", "-P " & aktop.Id).WaitForExit() : aktop.WaitForExit()
+        ' stays open. On Unix the viewer runs in the process group that setsid gave xdg-open.
         If Not (aktop Is Nothing OrElse aktop.HasExited) Then aktop.Kill()
+        If Environment.OSVersion.Platform = PlatformID.Unix And aktop IsNot Nothing Then Process.Start("pkill", "-KILL -g " & aktop.Id).WaitForExit()
         ' Regenerates the code first, so the preview always matches the current tree and styles.
         Button5_Click(Button5, System.EventArgs.Empty)
         Dim texd As String = "\documentclass{article}" & vbNewLine
@@ -208,10 +208,10 @@ Public Class Form1
         pd.WaitForExit()
 
         aktop = New System.Diagnostics.Process
-        ' Opens the PDF through its shell file association, on Unix through xdg-open. The process
-        ' is kept in aktop so the next preview can close it.
+        ' Opens the PDF through its shell file association, on Unix through xdg-open in a process
+        ' group of its own. The process is kept in aktop so the next preview can close it.
         aktop.StartInfo.FileName = My.Application.Info.DirectoryPath & "\tmp.pdf"
-        If Environment.OSVersion.Platform = PlatformID.Unix Then aktop.StartInfo = New ProcessStartInfo("xdg-open", """" & aktop.StartInfo.FileName.Replace("\", "/") & """")
+        If Environment.OSVersion.Platform = PlatformID.Unix Then aktop.StartInfo = New ProcessStartInfo("setsid", "xdg-open """ & aktop.StartInfo.FileName.Replace("\", "/") & """")
         aktop.Start()
     End Sub
 
