@@ -109,7 +109,8 @@ Public Class Form1
     Private Sub TreeView1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TreeView1.DoubleClick
         Dim akt As TreeNode = TreeView1.SelectedNode
         ' Loads the three fields back into the input boxes, reversing the concatenation in
-        ' Button1_Click.
+        ' Button1_Click. The root holds only its label.
+        If akt.Level = 0 Then TextBox2.Text = akt.Text : Exit Sub
         TextBox11.Text = akt.Text.Split("|")(2)
         TextBox1.Text = akt.Text.Split("|")(1)
         TextBox2.Text = akt.Text.Split("|")(0)

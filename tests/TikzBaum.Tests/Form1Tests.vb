@@ -166,8 +166,12 @@ Public Class Form1Tests
     Public Sub Doppelklick_laedt_die_drei_Felder()
         Starten()
         Baum()
-        GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.TreeView1, {EventArgs.Empty})
+        Dim Doppelklick = Sub() GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.TreeView1, {EventArgs.Empty})
+        Doppelklick()
         Assert.Equal({"D", "x", "2cm"}, {f.TextBox2.Text, f.TextBox1.Text, f.TextBox11.Text})
+        f.TreeView1.SelectedNode = f.TreeView1.Nodes(0)
+        Doppelklick()
+        Assert.Equal("A", f.TextBox2.Text)
     End Sub
 
     <Fact>
