@@ -16,22 +16,21 @@ Public Class Form1
             ' The first node becomes the root and stores only the plain label, with no "|" fields.
             ' This matches what TreeView1_AfterLabelEdit allows at level 0.
             If (TreeView1.Nodes.Count = 0) Then
-                Dim neu_1 As New TreeNode(TextBox2.Text)
-                TreeView1.Nodes.Add(neu_1)
-                TreeView1.SelectedNode = neu_1
+                Dim neu As New TreeNode(TextBox2.Text)
+                TreeView1.Nodes.Add(neu)
+                TreeView1.SelectedNode = neu
             Else
                 ' With nothing selected, new children go under the root.
                 If TreeView1.SelectedNode Is Nothing Then TreeView1.SelectedNode = TreeView1.Nodes.Item(0)
-                Dim lab_1 As String = TextBox2.Text
-                Dim addi_1 As String = TextBox11.Text
+                Dim lab As String = TextBox2.Text
                 ' A child's text holds three fields: label|edge label|spacing. For example, "B",
                 ' "ja" and "2cm" give "B|ja|2cm", and an empty spacing box gives "B|ja|".
-                lab_1 &= "|"
-                lab_1 &= TextBox1.Text
-                lab_1 &= "|"
-                lab_1 &= addi_1
-                Dim neu_1 As New TreeNode(lab_1)
-                TreeView1.SelectedNode.Nodes.Add(neu_1)
+                lab &= "|"
+                lab &= TextBox1.Text
+                lab &= "|"
+                lab &= TextBox11.Text
+                Dim neu As New TreeNode(lab)
+                TreeView1.SelectedNode.Nodes.Add(neu)
             End If
         End If
     End Sub
