@@ -269,11 +269,11 @@ Public Class Form1
         ' bin\pdflatex.exe. Otherwise neuset asks again.
         If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\sets.JuB") Then
             Dim txt As String = My.Computer.FileSystem.ReadAllText(My.Application.Info.DirectoryPath & "\sets.JuB")
-            Dim wissdk() As String = txt.Split(Chr(23))
-            If Not My.Computer.FileSystem.FileExists(wissdk(0) & "\bin\pdflatex.exe") Then
+            Dim felder() As String = txt.Split(Chr(23))
+            If Not My.Computer.FileSystem.FileExists(felder(0) & "\bin\pdflatex.exe") Then
                 neuset()
             Else
-                pfad = wissdk(0)
+                pfad = felder(0)
             End If
         Else
             neuset()
