@@ -247,14 +247,14 @@ Public Class Form1
             pfad = "C:\Programme\MiKTeX 2.9\miktex"
         Else
             If MsgBox("Bitte wählen Sie zunächst Ihren MikTeX-Order aus!" & vbNewLine & "Er befindet sich üblicherweise bei C:\Programme\MiKTeX 2.9\miktex", MsgBoxStyle.OkCancel) = MsgBoxResult.Cancel Then Me.Close() : Exit Sub
-            Dim Speicherdialog As New FolderBrowserDialog
-            Speicherdialog.SelectedPath = "C:\Programme\MiKTeX 2.9\miktex"
+            Dim Ordnerdialog As New FolderBrowserDialog
+            Ordnerdialog.SelectedPath = "C:\Programme\MiKTeX 2.9\miktex"
             Do
-                If Speicherdialog.ShowDialog() <> DialogResult.OK Then Me.Close() : Exit Sub
+                If Ordnerdialog.ShowDialog() <> DialogResult.OK Then Me.Close() : Exit Sub
                 ' The match is unanchored and case-sensitive. "D:\Tools\MiKTeX 2.9\miktex"
                 ' matches, while "D:\miktex" and "D:\x\MiKTeX" do not.
-                If System.Text.RegularExpressions.Regex.IsMatch(Speicherdialog.SelectedPath, ".:\\.*\\miktex") Then
-                    pfad = Speicherdialog.SelectedPath
+                If System.Text.RegularExpressions.Regex.IsMatch(Ordnerdialog.SelectedPath, ".:\\.*\\miktex") Then
+                    pfad = Ordnerdialog.SelectedPath
                     Exit Do
                 Else
                     If MsgBox("Verzeichnis ist nicht miktex-Ordner!" & vbNewLine & "Bitte einen Ordner wie C:\Programme\MiKTeX 2.9\miktex auswählen", MsgBoxStyle.OkCancel) = MsgBoxResult.Cancel Then Me.Close() : Exit Sub
