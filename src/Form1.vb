@@ -142,7 +142,7 @@ Public Class Form1
         text &= "\node()[Wurzel]{" & TreeView1.Nodes(0).Text & "}" & vbNewLine
         text &= ausser(TreeView1.Nodes(0).Nodes)
         text &= ";\end{tikzpicture}"
-        TextBox13.Text = text.ToString
+        TextBox13.Text = text
     End Sub
 
     ''' <summary>
